@@ -268,9 +268,9 @@ Public Class Form2
             actcom(1) = ""
         Else
             If Tb_1.Text <> "" Then
-                If Cmb_1.SelectedIndex = 0 Then actcom(1) = keycode(1)
                 ' Reads the key back from settings, so it gets the key just saved if one was
                 ' captured, otherwise the one already stored.
+                If Cmb_1.SelectedIndex = 0 Then actcom(1) = GetSetting(Application.ProductName, "cmd1", "key", "")
                 If Cmb_1.SelectedIndex > 0 And Tb_o1.Text <> "" Then actcom(1) = GetSetting(Application.ProductName, "cmd1", "key", "")
             End If
         End If
@@ -286,7 +286,7 @@ Public Class Form2
             actcom(2) = ""
         Else
             If Tb_2.Text <> "" Then
-                If Cmb_2.SelectedIndex = 0 Then actcom(2) = keycode(2)
+                If Cmb_2.SelectedIndex = 0 Then actcom(2) = GetSetting(Application.ProductName, "cmd2", "key", "")
                 If Cmb_2.SelectedIndex > 0 And Tb_o2.Text <> "" Then actcom(2) = GetSetting(Application.ProductName, "cmd2", "key", "")
             End If
         End If
@@ -302,7 +302,7 @@ Public Class Form2
             actcom(3) = ""
         Else
             If Tb_3.Text <> "" Then
-                If Cmb_3.SelectedIndex = 0 Then actcom(3) = keycode(3)
+                If Cmb_3.SelectedIndex = 0 Then actcom(3) = GetSetting(Application.ProductName, "cmd3", "key", "")
                 If Cmb_3.SelectedIndex > 0 And Tb_o3.Text <> "" Then actcom(3) = GetSetting(Application.ProductName, "cmd3", "key", "")
             End If
         End If

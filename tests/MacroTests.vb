@@ -1,0 +1,69 @@
+Imports System.IO
+
+Public Class MacroTests
+    Private Declare Function dup Lib "libc" (ByVal fd As Integer) As Integer
+    Private Declare Function dup2 Lib "libc" (ByVal fd As Integer, ByVal fd2 As Integer) As Integer
+
+    Private ReadOnly cartella As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    Private Shared Function Aspetta(ByVal condizione As Func(Of Boolean)) As Boolean
+        For i = 1 To 50
+            If condizione() Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Runs azione with standard error, which the processes it starts inherit, sent to a file,
+    ''' and returns that file's path.
+    ''' </summary>
+    Private Function ConErrori(ByVal azione As Action) As String
+        Dim file As String = Path.Combine(cartella, "stderr")
+        Using f As New FileStream(file, FileMode.Create)
+            Dim salvato As Integer = dup(2)
+            dup2(f.SafeFileHandle.DangerousGetHandle().ToInt32(), 2)
+            Try
+                azione()
+            Finally
+                dup2(salvato, 2)
+            End Try
+        End Using
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub CommandRunsOnlyWhileAttivo()
+        Dim uscita As String = Path.Combine(cartella, "uscita.txt")
+        Salva(1, "115", "esegui comando", "echo fatto > " & uscita)
+        Avvia(Sub() Form1.Mnu_attivo.PerformClick(),
+              Sub() checkMacro(115),
+              Sub() Form1.Mnu_attivo.PerformClick(),
+              Sub()
+                  Assert.False(File.Exists(uscita))
+                  checkMacro(116)
+                  checkMacro(115)
+              End Sub)
+        Assert.True(Aspetta(Function() File.Exists(uscita) AndAlso File.ReadAllText(uscita) = "fatto" & vbLf))
+    End Sub
+
+    <Fact>
+    Public Sub SpegniPcReachesTheShutdownStandIn()
+        Salva(3, "27", "spegni pc", "")
+        Dim errori As String = ConErrori(Sub() Avvia(Sub() checkMacro(27)))
+        Assert.True(Aspetta(Function() File.ReadAllText(errori) = "shutdown stand-in: -s -f -t 00" & vbLf))
+    End Sub
+
+    <Fact>
+    Public Sub ApplyKeepsASavedSpegniPcRowArmed()
+        Salva(1, "115", "spegni pc", "")
+        Avvia(Sub() Form1.Mnu_setup.PerformClick(),
+              Sub()
+                  Dim setup As Form2 = Application.OpenForms("Form2")
+                  Assert.Equal("115", actcom(1))
+                  setup.Bt_apply.PerformClick()
+                  Assert.Equal("115", actcom(1))
+                  Assert.False(setup.Bt_apply.Enabled)
+              End Sub)
+    End Sub
+End Class
