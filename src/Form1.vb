@@ -1,4 +1,9 @@
 Public Class Form1
+    Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Integer) As Short
+
+    ' Each key's state at the previous tick, by virtual-key code.
+    Private giu(255) As Boolean
+
     ' Loaded once, so the tray icon is replaced only when the state changes.
     Private ReadOnly icoSetup As Icon = My.Resources.BTyellow
     Private ReadOnly icoAttivo As Icon = My.Resources.BTred
@@ -26,6 +31,9 @@ Public Class Form1
         Mnu_attivo.Checked = mActive
     End Sub
 
+    ''' <summary>
+    ''' The key listener: polls every key, wherever the focus is, and hands on each change.
+    ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If mQuit Then
             Timer1.Enabled = False
@@ -33,6 +41,28 @@ Public Class Form1
         End If
         ' Setup and the Attivo item change the state elsewhere; the icon follows it here.
         aggiornaIcona()
+        Dim k, n As Integer
+        ' Codes below 8 are mouse buttons; 16 to 18 are Shift, Ctrl and Alt of either side, which
+        ' are read as their left and right codes 160 to 165.
+        For k = 8 To 255
+            If k >= 16 And k <= 18 Then Continue For
+            Dim premuto As Boolean = GetAsyncKeyState(k) < 0
+            If premuto = giu(k) Then Continue For
+            giu(k) = premuto
+            If premuto Then
+                ShowinPlancia(k, 1)
+                If mStop Then
+                    For n = 1 To 3
+                        If mykey(n) = "read" Then mykey(n) = CStr(k)
+                    Next
+                    Form2.keysend()
+                Else
+                    checkMacro(k)
+                End If
+            Else
+                ShowinPlancia(k, 0)
+            End If
+        Next
     End Sub
 
     Private Sub Mnu_setup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mnu_setup.Click

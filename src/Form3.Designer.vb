@@ -118,7 +118,7 @@ Partial Class Form3
         'Picjoy1
         '
         Me.Picjoy1.Image = CType(resources.GetObject("Picjoy1.Image"), System.Drawing.Image)
-        Me.Picjoy1.Location = New System.Drawing.Point(47, 75)
+        Me.Picjoy1.Location = New System.Drawing.Point(46, 75)
         Me.Picjoy1.Name = "Picjoy1"
         Me.Picjoy1.Size = New System.Drawing.Size(76, 77)
         Me.Picjoy1.TabIndex = 4
