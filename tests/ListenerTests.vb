@@ -37,11 +37,7 @@ Public Class ListenerTests
     Public Sub ArmedKeyRunsItsSlotWithSetupClosed()
         Salva(1, "162", "esegui comando", "touch " & segno)
         Avvia(Sub() Tasto("keydown", "Control_L"), Sub() Tasto("keyup", "Control_L"))
-        For i = 1 To 50
-            If File.Exists(segno) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.True(File.Exists(segno))
+        Assert.True(Aspetta(Function() File.Exists(segno)))
     End Sub
 
     <Fact>

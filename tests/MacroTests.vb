@@ -6,14 +6,6 @@ Public Class MacroTests
 
     Private ReadOnly cartella As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
-    Private Shared Function Aspetta(ByVal condizione As Func(Of Boolean)) As Boolean
-        For i = 1 To 50
-            If condizione() Then Return True
-            Threading.Thread.Sleep(100)
-        Next
-        Return False
-    End Function
-
     ''' <summary>
     ''' Runs azione with standard error, which the processes it starts inherit, sent to a file,
     ''' and returns that file's path.
@@ -48,10 +40,24 @@ Public Class MacroTests
     End Sub
 
     <Fact>
+    Public Sub ProgramStartsNormalAndMinimized()
+        Dim programma As String = Path.Combine(cartella, "prog.sh")
+        Dim segno As String = Path.Combine(cartella, "segno")
+        File.WriteAllText(programma, "#!/bin/sh" & vbLf & "echo $$ >> " & segno & vbLf)
+        Process.Start("chmod", "+x " & programma).WaitForExit()
+        Salva(1, "112", "esegui programma", programma)
+        Salva(2, "113", "esegui prog. minimiz.", programma)
+        Dim errori As String = ConErrori(Sub() Avvia(Sub() checkMacro(112), Sub() checkMacro(113)))
+        Assert.True(Aspetta(Function() File.Exists(segno) AndAlso File.ReadAllLines(segno).Length = 2))
+        Assert.Equal({"ShellExecuteA: " & programma & " (show 1)", "ShellExecuteA: " & programma & " (show 0)"},
+                     File.ReadAllLines(errori).Where(Function(riga) riga.StartsWith("ShellExecuteA")))
+    End Sub
+
+    <Fact>
     Public Sub SpegniPcReachesTheShutdownStandIn()
         Salva(3, "27", "spegni pc", "")
         Dim errori As String = ConErrori(Sub() Avvia(Sub() checkMacro(27)))
-        Assert.True(Aspetta(Function() File.ReadAllText(errori) = "shutdown stand-in: -s -f -t 00" & vbLf))
+        Assert.True(Aspetta(Function() File.ReadAllLines(errori).Contains("shutdown stand-in: -s -f -t 00")))
     End Sub
 
     <Fact>

@@ -20,6 +20,15 @@ Module Programma
         SaveSetting(Prodotto, "cmd" & slot, "opt", opt)
     End Sub
 
+    ' What the program starts runs on its own: this waits for it, five seconds at the most.
+    Function Aspetta(ByVal condizione As Func(Of Boolean)) As Boolean
+        For i = 1 To 50
+            If condizione() Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
     Sub Avvia(ByVal ParamArray passi() As Action)
         ' A new start: nothing is left of the state that an earlier run set.
         mQuit = False
