@@ -55,6 +55,9 @@ Public Class MacroTests
 
     <Fact>
     Public Sub SpegniPcReachesTheShutdownStandIn()
+        ' Never the machine's own shutdown: the stand-in must be the first that PATH gives.
+        Dim primo As String = Environment.GetEnvironmentVariable("PATH").Split(":"c).Select(Function(d) Path.Combine(d, "shutdown")).First(AddressOf File.Exists)
+        Assert.EndsWith("/stubs/shutdown", primo)
         Salva(3, "27", "spegni pc", "")
         Dim errori As String = ConErrori(Sub() Avvia(Sub() checkMacro(27)))
         Assert.True(Aspetta(Function() File.ReadAllLines(errori).Contains("shutdown stand-in: -s -f -t 00")))
