@@ -7,8 +7,8 @@ Imports System.IO
 Public Class ListenerTests
     Private ReadOnly segno As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
 
-    Private Shared Sub Tasto(ByVal azione As String, ByVal tasto As String)
-        Process.Start("xdotool", azione & " " & tasto).WaitForExit()
+    Private Shared Sub Tasto(ByVal azione As String, ByVal tasti As String)
+        Process.Start("xdotool", azione & " " & tasti).WaitForExit()
     End Sub
 
     <Fact>
@@ -46,14 +46,12 @@ Public Class ListenerTests
         Avvia(Sub() Form1.Mnu_player.PerformClick(),
               Sub()
                   player = Application.OpenForms("Form3")
-                  Tasto("keydown", "Control_L")
-                  Tasto("keydown", "Left")
+                  Tasto("keydown", "Control_L Left")
               End Sub,
               Sub()
                   Assert.True(player.Psw1.Visible)
                   Assert.Equal(31, player.Picjoy1.Left)
-                  Tasto("keyup", "Control_L")
-                  Tasto("keyup", "Left")
+                  Tasto("keyup", "Control_L Left")
               End Sub,
               Sub()
                   Assert.False(player.Psw1.Visible)
