@@ -170,7 +170,7 @@ Public Class Form2
             Bt_sfoglia1.Enabled = False
         Else
             Tb_o1.Enabled = False
-            Bt_sfoglia1.Enabled = True
+            Bt_sfoglia1.Enabled = False
         End If
         checkcomplete()
     End Sub
@@ -184,7 +184,7 @@ Public Class Form2
             Bt_sfoglia2.Enabled = False
         Else
             Tb_o2.Enabled = False
-            Bt_sfoglia2.Enabled = True
+            Bt_sfoglia2.Enabled = False
         End If
         checkcomplete()
     End Sub
@@ -197,7 +197,7 @@ Public Class Form2
             Bt_sfoglia3.Enabled = False
         Else
             Tb_o3.Enabled = False
-            Bt_sfoglia3.Enabled = True
+            Bt_sfoglia3.Enabled = False
         End If
         checkcomplete()
     End Sub

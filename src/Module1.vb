@@ -1,11 +1,11 @@
 Module Module1
     Public mActive As Boolean
     Private Declare Function ShellExecute Lib "shell32.dll" Alias _
-     "ShellExecuteA" (ByVal hwnd As Long, ByVal lpszOp As String, _
+     "ShellExecuteA" (ByVal hwnd As IntPtr, ByVal lpszOp As String, _
      ByVal lpszFile As String, ByVal lpszParams As String, _
-     ByVal lpszDir As String, ByVal FsShowCmd As Long) As Long
+     ByVal lpszDir As String, ByVal FsShowCmd As Integer) As IntPtr
 
-    Private Declare Function GetDesktopWindow Lib "user32" () As Long
+    Private Declare Function GetDesktopWindow Lib "user32" () As IntPtr
 
     Public mykey(5) As String
     Public actcom(5) As String
@@ -69,12 +69,13 @@ Module Module1
                             Shell("shutdown -s -f -t 00", Microsoft.VisualBasic.AppWinStyle.Hide)
                         Case "esegui programma"
                             Dim mPath As String = GetSetting(Application.ProductName, "cmd" & i, "opt", "")
-                            Dim lDesktopHwnd As Long = GetDesktopWindow()
+                            Dim lDesktopHwnd As IntPtr = GetDesktopWindow()
                             ShellExecute(lDesktopHwnd, "Open", mPath, "", "", 1)
                         Case "esegui prog. minimiz."
                             Dim mPath As String = GetSetting(Application.ProductName, "cmd" & i, "opt", "")
-                            Dim lDesktopHwnd As Long = GetDesktopWindow()
-                            ShellExecute(lDesktopHwnd, "Open", mPath, "", "", 0)
+                            Dim lDesktopHwnd As IntPtr = GetDesktopWindow()
+                            ' 7 is SW_SHOWMINNOACTIVE: the window opens minimised and the focus stays put.
+                            ShellExecute(lDesktopHwnd, "Open", mPath, "", "", 7)
                         Case "esegui comando"
                             Dim mComand As String = GetSetting(Application.ProductName, "cmd" & i, "opt", "")
                             ' The "opt" text is passed unchanged to cmd.exe /c, with its window

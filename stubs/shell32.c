@@ -18,17 +18,17 @@ static void *reap(void *pid)
     return NULL;
 }
 
-long long ShellExecuteA(long long hwnd, const char *op, const char *file, const char *params,
-                        const char *dir, long long show)
+void *ShellExecuteA(void *hwnd, const char *op, const char *file, const char *params,
+                    const char *dir, int show)
 {
     pid_t pid;
     pthread_t reaper;
     char *argv[] = {(char *)file, NULL};
-    fprintf(stderr, "ShellExecuteA: %s (show %lld)\n", file, show);
+    fprintf(stderr, "ShellExecuteA: %s (show %d)\n", file, show);
     int err = posix_spawn(&pid, file, NULL, NULL, argv, environ);
     if (err != 0)
-        return err == ENOENT ? 2 : 5; /* SE_ERR_FNF, SE_ERR_ACCESSDENIED */
+        return (void *)(intptr_t)(err == ENOENT ? 2 : 5); /* SE_ERR_FNF, SE_ERR_ACCESSDENIED */
     if (pthread_create(&reaper, NULL, reap, (void *)(intptr_t)pid) == 0)
         pthread_detach(reaper);
-    return 42;
+    return (void *)42;
 }

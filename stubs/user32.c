@@ -96,7 +96,7 @@ short GetAsyncKeyState(int vk)
     return 0;
 }
 
-long long GetDesktopWindow(void)
+void *GetDesktopWindow(void)
 {
-    return open_display() ? (long long)DefaultRootWindow(display) : 0;
+    return open_display() ? (void *)DefaultRootWindow(display) : NULL;
 }

@@ -49,7 +49,7 @@ Public Class MacroTests
         Salva(2, "113", "esegui prog. minimiz.", programma)
         Dim errori As String = ConErrori(Sub() Avvia(Sub() checkMacro(112), Sub() checkMacro(113)))
         Assert.True(Aspetta(Function() File.Exists(segno) AndAlso File.ReadAllLines(segno).Length = 2))
-        Assert.Equal({"ShellExecuteA: " & programma & " (show 1)", "ShellExecuteA: " & programma & " (show 0)"},
+        Assert.Equal({"ShellExecuteA: " & programma & " (show 1)", "ShellExecuteA: " & programma & " (show 7)"},
                      File.ReadAllLines(errori).Where(Function(riga) riga.StartsWith("ShellExecuteA")))
     End Sub
 
