@@ -42,10 +42,10 @@ Public Class Form1
         ' Setup and the Attivo item change the state elsewhere; the icon follows it here.
         aggiornaIcona()
         Dim k, n As Integer
-        ' Codes below 8 are mouse buttons; 16 to 18 are Shift, Ctrl and Alt of either side, which
-        ' are read as their left and right codes 160 to 165.
+        ' Codes below 8 are mouse buttons. ShiftKey, ControlKey and Menu are Shift, Ctrl and Alt of
+        ' either side, which are read as their left and right keys, LShiftKey to RMenu.
         For k = 8 To 255
-            If k >= 16 And k <= 18 Then Continue For
+            If k >= Keys.ShiftKey And k <= Keys.Menu Then Continue For
             Dim premuto As Boolean = GetAsyncKeyState(k) < 0
             If premuto = giu(k) Then Continue For
             giu(k) = premuto

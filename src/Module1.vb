@@ -92,61 +92,61 @@ Module Module1
         End Try
     End Sub
     ''' <summary>
-    ''' Maps a virtual key code to a label for an Italian keyboard. Codes 186 to 226 are
+    ''' Maps a virtual key code to a label for an Italian keyboard. The Oem keys are
     ''' layout-specific.
     ''' </summary>
     Function Carattere(ByVal keycode As Long) As String
         Dim car As String
         'COMANDI----------------------------------
         Select Case keycode
-            Case 8 : car = "del"
-            Case 9 : car = "tab"
-            Case 13 : car = "invio"
-            Case 19 : car = "pausa"
-            Case 20 : car = "caps"
-            Case 27 : car = "esc"
-            Case 32 : car = "spazio"
-            Case 33 : car = "pag su"
-            Case 34 : car = "pag giu"
-            Case 35 : car = "fine"
-            Case 36 : car = "inizio"
-            Case 37 : car = "freccia sinistra"
-            Case 38 : car = "freccia su"
-            Case 39 : car = "freccia destra"
-            Case 40 : car = "freccia giu"
-            Case 44 : car = "stamp"
-            Case 45 : car = "ins"
-            Case 46 : car = "canc"
-            Case 91 : car = "windows"
+            Case Keys.Back : car = "del"
+            Case Keys.Tab : car = "tab"
+            Case Keys.Enter : car = "invio"
+            Case Keys.Pause : car = "pausa"
+            Case Keys.CapsLock : car = "caps"
+            Case Keys.Escape : car = "esc"
+            Case Keys.Space : car = "spazio"
+            Case Keys.PageUp : car = "pag su"
+            Case Keys.PageDown : car = "pag giu"
+            Case Keys.End : car = "fine"
+            Case Keys.Home : car = "inizio"
+            Case Keys.Left : car = "freccia sinistra"
+            Case Keys.Up : car = "freccia su"
+            Case Keys.Right : car = "freccia destra"
+            Case Keys.Down : car = "freccia giu"
+            Case Keys.PrintScreen : car = "stamp"
+            Case Keys.Insert : car = "ins"
+            Case Keys.Delete : car = "canc"
+            Case Keys.LWin : car = "windows"
             ' Example: 100 gives "numpad 4".
-            Case 96 To 105 : car = "numpad " & (keycode - 96)
-            Case 106 : car = "numpad *"
-            Case 107 : car = "numpad +"
-            Case 109 : car = "numpad -"
-            Case 110 : car = "numpad ."
-            Case 111 : car = "numpad /"
+            Case Keys.NumPad0 To Keys.NumPad9 : car = "numpad " & (keycode - Keys.NumPad0)
+            Case Keys.Multiply : car = "numpad *"
+            Case Keys.Add : car = "numpad +"
+            Case Keys.Subtract : car = "numpad -"
+            Case Keys.Decimal : car = "numpad ."
+            Case Keys.Divide : car = "numpad /"
             ' Example: 115 gives "F4".
-            Case 112 To 123 : car = "F" & (keycode - 111)
-            Case 144 : car = "bloc num"
-            Case 160 : car = "shift sinistro"
-            Case 161 : car = "shift destro"
-            Case 162 : car = "ctrl sinistro"
-            Case 163 : car = "ctrl destro"
-            Case 164 : car = "alt"
-            Case 165 : car = "alt-gr"
+            Case Keys.F1 To Keys.F12 : car = "F" & (keycode - Keys.F1 + 1)
+            Case Keys.NumLock : car = "bloc num"
+            Case Keys.LShiftKey : car = "shift sinistro"
+            Case Keys.RShiftKey : car = "shift destro"
+            Case Keys.LControlKey : car = "ctrl sinistro"
+            Case Keys.RControlKey : car = "ctrl destro"
+            Case Keys.LMenu : car = "alt"
+            Case Keys.RMenu : car = "alt-gr"
             'ITALIANO-----------------------------------
-            Case 186 : car = "è"
-            Case 187 : car = "+"
-            Case 188 : car = ","
-            Case 189 : car = "-"
-            Case 190 : car = "."
-            Case 191 : car = "ù"
-            Case 192 : car = "ò"
-            Case 219 : car = "'"
-            Case 220 : car = "\"
-            Case 221 : car = "ì"
-            Case 222 : car = "à"
-            Case 226 : car = "<"
+            Case Keys.Oem1 : car = "è"
+            Case Keys.Oemplus : car = "+"
+            Case Keys.Oemcomma : car = ","
+            Case Keys.OemMinus : car = "-"
+            Case Keys.OemPeriod : car = "."
+            Case Keys.Oem2 : car = "ù"
+            Case Keys.Oem3 : car = "ò"
+            Case Keys.Oem4 : car = "'"
+            Case Keys.Oem5 : car = "\"
+            Case Keys.Oem6 : car = "ì"
+            Case Keys.Oem7 : car = "à"
+            Case Keys.Oem102 : car = "<"
             Case Else
                 ' Letters and digits use the same codes as their characters, so Chr(65) gives "A".
                 car = Chr(keycode)
@@ -160,173 +160,172 @@ Module Module1
     ''' </summary>
     Sub ShowinPlancia(ByVal keyc As Long, ByVal keyst As Byte)
         If Not Application.OpenForms().OfType(Of Form).Contains(Form3) Then Exit Sub
-        If keyc = 162 Then
+        If keyc = Keys.LControlKey Then
             If keyst = 1 Then
                 Form3.Psw1.Visible = True
             Else
                 Form3.Psw1.Visible = False
             End If
         End If
-        If keyc = 164 Then
+        If keyc = Keys.LMenu Then
             If keyst = 1 Then
                 Form3.Psw2.Visible = True
             Else
                 Form3.Psw2.Visible = False
             End If
         End If
-        If keyc = 32 Then
+        If keyc = Keys.Space Then
             If keyst = 1 Then
                 Form3.Psw3.Visible = True
             Else
                 Form3.Psw3.Visible = False
             End If
         End If
-        If keyc = 160 Then
+        If keyc = Keys.LShiftKey Then
             If keyst = 1 Then
                 Form3.Psw4.Visible = True
             Else
                 Form3.Psw4.Visible = False
             End If
         End If
-        If keyc = 90 Then
+        If keyc = Keys.Z Then
             If keyst = 1 Then
                 Form3.Psw5.Visible = True
             Else
                 Form3.Psw5.Visible = False
             End If
         End If
-        If keyc = 88 Then
+        If keyc = Keys.X Then
             If keyst = 1 Then
                 Form3.Psw6.Visible = True
             Else
                 Form3.Psw6.Visible = False
             End If
         End If
-        ' Arrow codes 37 to 40 move the left stick 15 pixels from its rest point (Left 46, Top
-        ' 75). A release always returns it to the centre of that axis, even if the opposite
+        ' The arrow keys move the left stick 15 pixels from its rest point (Left 46, Top 75). A release always returns it to the centre of that axis, even if the opposite
         ' direction is still held.
-        If keyc = 37 Then
+        If keyc = Keys.Left Then
             If keyst = 1 Then
                 Form3.Picjoy1.Left = 31
             Else
                 Form3.Picjoy1.Left = 46
             End If
         End If
-        If keyc = 38 Then
+        If keyc = Keys.Up Then
             If keyst = 1 Then
                 Form3.Picjoy1.Top = 60
             Else
                 Form3.Picjoy1.Top = 75
             End If
         End If
-        If keyc = 39 Then
+        If keyc = Keys.Right Then
             If keyst = 1 Then
                 Form3.Picjoy1.Left = 61
             Else
                 Form3.Picjoy1.Left = 46
             End If
         End If
-        If keyc = 40 Then
+        If keyc = Keys.Down Then
             If keyst = 1 Then
                 Form3.Picjoy1.Top = 90
             Else
                 Form3.Picjoy1.Top = 75
             End If
         End If
-        If keyc = 65 Then
+        If keyc = Keys.A Then
             If keyst = 1 Then
                 Form3.Psw1b.Visible = True
             Else
                 Form3.Psw1b.Visible = False
             End If
         End If
-        If keyc = 83 Then
+        If keyc = Keys.S Then
             If keyst = 1 Then
                 Form3.Psw2b.Visible = True
             Else
                 Form3.Psw2b.Visible = False
             End If
         End If
-        If keyc = 81 Then
+        If keyc = Keys.Q Then
             If keyst = 1 Then
                 Form3.Psw3b.Visible = True
             Else
                 Form3.Psw3b.Visible = False
             End If
         End If
-        If keyc = 87 Then
+        If keyc = Keys.W Then
             If keyst = 1 Then
                 Form3.Psw4b.Visible = True
             Else
                 Form3.Psw4b.Visible = False
             End If
         End If
-        If keyc = 73 Then
+        If keyc = Keys.I Then
             If keyst = 1 Then
                 Form3.Psw5b.Visible = True
             Else
                 Form3.Psw5b.Visible = False
             End If
         End If
-        If keyc = 75 Then
+        If keyc = Keys.K Then
             If keyst = 1 Then
                 Form3.Psw6b.Visible = True
             Else
                 Form3.Psw6b.Visible = False
             End If
         End If
-        ' The right stick uses the same 15 pixel offsets around its own rest point (Left 467, Top
-        ' 75).
-        If keyc = 68 Then
+        ' D, R, G and F move the right stick by the same 15 pixels around its own rest point (Left
+        ' 467, Top 75).
+        If keyc = Keys.D Then
             If keyst = 1 Then
                 Form3.Picjoy2.Left = 452
             Else
                 Form3.Picjoy2.Left = 467
             End If
         End If
-        If keyc = 82 Then
+        If keyc = Keys.R Then
             If keyst = 1 Then
                 Form3.Picjoy2.Top = 60
             Else
                 Form3.Picjoy2.Top = 75
             End If
         End If
-        If keyc = 71 Then
+        If keyc = Keys.G Then
             If keyst = 1 Then
                 Form3.Picjoy2.Left = 482
             Else
                 Form3.Picjoy2.Left = 467
             End If
         End If
-        If keyc = 70 Then
+        If keyc = Keys.F Then
             If keyst = 1 Then
                 Form3.Picjoy2.Top = 90
             Else
                 Form3.Picjoy2.Top = 75
             End If
         End If
-        If keyc = 53 Then
+        If keyc = Keys.D5 Then
             If keyst = 1 Then
                 Form3.Piccoin1.Visible = True
             Else
                 Form3.Piccoin1.Visible = False
             End If
         End If
-        If keyc = 54 Then
+        If keyc = Keys.D6 Then
             If keyst = 1 Then
                 Form3.Piccoin2.Visible = True
             Else
                 Form3.Piccoin2.Visible = False
             End If
         End If
-        If keyc = 49 Then
+        If keyc = Keys.D1 Then
             If keyst = 1 Then
                 Form3.Pic1p.Visible = True
             Else
                 Form3.Pic1p.Visible = False
             End If
         End If
-        If keyc = 50 Then
+        If keyc = Keys.D2 Then
             If keyst = 1 Then
                 Form3.Pic2p.Visible = True
             Else
