@@ -69,13 +69,11 @@ Module Module1
                             Shell("shutdown -s -f -t 00", Microsoft.VisualBasic.AppWinStyle.Hide)
                         Case "esegui programma"
                             Dim mPath As String = GetSetting(Application.ProductName, "cmd" & i, "opt", "")
-                            Dim lDesktopHwnd As IntPtr = GetDesktopWindow()
-                            ShellExecute(lDesktopHwnd, "Open", mPath, "", "", 1)
+                            ShellExecute(GetDesktopWindow(), "Open", mPath, "", "", 1)
                         Case "esegui prog. minimiz."
                             Dim mPath As String = GetSetting(Application.ProductName, "cmd" & i, "opt", "")
-                            Dim lDesktopHwnd As IntPtr = GetDesktopWindow()
                             ' 7 is SW_SHOWMINNOACTIVE: the window opens minimised and the focus stays put.
-                            ShellExecute(lDesktopHwnd, "Open", mPath, "", "", 7)
+                            ShellExecute(GetDesktopWindow(), "Open", mPath, "", "", 7)
                         Case "esegui comando"
                             Dim mComand As String = GetSetting(Application.ProductName, "cmd" & i, "opt", "")
                             ' The "opt" text is passed unchanged to cmd.exe /c, with its window
