@@ -200,8 +200,9 @@ Module Module1
                 Form3.Psw6.Visible = False
             End If
         End If
-        ' The arrow keys move the left stick 15 pixels from its rest point (Left 46, Top 75). A release always returns it to the centre of that axis, even if the opposite
-        ' direction is still held.
+        ' The arrow keys move the left stick 15 pixels from its rest point (Left 46, Top 75). A
+        ' release always returns it to the centre of that axis, even if the opposite direction is
+        ' still held.
         If keyc = Keys.Left Then
             If keyst = 1 Then
                 Form3.Picjoy1.Left = 31
